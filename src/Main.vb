@@ -296,7 +296,7 @@ Public Class Main
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         On Error Resume Next
         Call MakeADir(Me.tBase.Text)
-        Process.Start(Me.tBase.Text)
+        Call OPENURL(Me.tBase.Text)
     End Sub
 
     Private Sub tmrLog_Tick(sender As Object, e As EventArgs) Handles tmrLog.Tick
