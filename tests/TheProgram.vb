@@ -1,14 +1,17 @@
 Imports System.Reflection
 
 ' The program, started as it starts itself, on a thread of its own: so each test has a default form
-' of its own, with the settings saved beforehand and an output folder of its own.
+' of its own, with the settings saved beforehand and an output folder of its own. Its thread ends
+' with the test, since Mono's drawing hangs when two programs paint at once.
 Public Class TheProgram
+    Implements IDisposable
 
     Public Shared ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "cpu-log-tests-" & Process.GetCurrentProcess().Id)
     ' What xdg-open was asked to open, a line each: the tests' own xdg-open only notes it.
     Public Shared ReadOnly Opened As String = Path.Combine(Root, "opened.txt")
     Public ReadOnly Folder As String = Path.Combine(Root, Path.GetRandomFileName())
     Public Form As Main
+    Private ReadOnly UI As Thread
 
     Shared Sub New()
         Directory.CreateDirectory(Root)
@@ -21,14 +24,20 @@ Public Class TheProgram
         Directory.CreateDirectory(Folder)
         RegSave("basedir", Folder & "\")
         RegSave("freq", "5")
-        Dim ui As New Thread(Sub()
-                                 Form = Global.Log_CPU_Usage.My.MyProject.Forms.Main
-                                 Call New Global.Log_CPU_Usage.My.MyApplication().Run(New String() {})
-                             End Sub)
-        ui.IsBackground = True
-        ui.Start()
+        UI = New Thread(Sub()
+                            Form = Global.Log_CPU_Usage.My.MyProject.Forms.Main
+                            Call New Global.Log_CPU_Usage.My.MyApplication().Run(New String() {})
+                        End Sub)
+        UI.IsBackground = True
+        UI.Start()
         ' Main_Load ends by starting Timer2.
         WaitFor(Function() Form IsNot Nothing AndAlso Form.IsHandleCreated AndAlso OnForm(Function(f) f.Timer2.Enabled))
+    End Sub
+
+    ' Ends the program's thread without closing the window, which would end the tests too.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Form.BeginInvoke(New Action(AddressOf Application.ExitThread))
+        UI.Join(5000)
     End Sub
 
     ' Does a step on the program's thread, where its own events run.
@@ -55,6 +64,7 @@ Public Class TheProgram
             OnForm(Sub(f) FindButton(dialog, name).PerformClick())
             WaitFor(Function() OnForm(Function(f) Not dialog.Visible))
         Next
+        WaitFor(Function() stepDone.IsCompleted)
         Form.EndInvoke(stepDone)
         Return titles
     End Function
