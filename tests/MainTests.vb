@@ -1,5 +1,3 @@
-Imports System.Text.RegularExpressions
-
 ' Each test works the program's own default form, started afresh (TheProgram).
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 Public Class MainTests

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' The program, started as it starts itself, on a thread of its own: so each test has a default form
 ' of its own, with the settings saved beforehand and an output folder of its own. Its thread ends
 ' with the test, since Mono's drawing hangs when two programs paint at once.
