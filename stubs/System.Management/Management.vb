@@ -42,7 +42,7 @@ Public Class ManagementObjectSearcher
     Private ReadOnly Query As String
 
     ' Busy and total jiffies of each /proc/stat line at the previous query.
-    Private Shared LastTimes As New Dictionary(Of String, Long())
+    Private Shared ReadOnly LastTimes As New Dictionary(Of String, Long())
 
     Public Sub New(ByVal scope As ManagementScope, ByVal query As ObjectQuery)
         Me.New(query.QueryString)
@@ -67,9 +67,8 @@ Public Class ManagementObjectSearcher
         Dim fields As New Dictionary(Of String, String)
         For Each line As String In Split(Lscpu("") & vbLf & File.ReadAllText("/proc/cpuinfo"), vbLf)
             Dim colon As Integer = InStr(line, ":")
-            If colon > 0 AndAlso Not fields.ContainsKey(Left(line, colon - 1).Trim()) Then
-                fields(Left(line, colon - 1).Trim()) = Mid(line, colon + 1).Trim()
-            End If
+            Dim key As String = Left(line, Math.Max(colon - 1, 0)).Trim()
+            If colon > 0 AndAlso Not fields.ContainsKey(key) Then fields(key) = Mid(line, colon + 1).Trim()
         Next
         Dim field = Function(name As String) If(fields.ContainsKey(name), fields(name), "")
         Dim mhz As String = field("CPU max MHz")
