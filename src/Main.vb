@@ -112,7 +112,10 @@ Public Class Main
             Dim searcher As New Management.ManagementObjectSearcher _
                  ("select * from Win32_PerfFormattedData_PerfOS_Processor")
 
-            Dim query = (From mo As ManagementObject In searcher.Get Select New With {.Name = mo("Name"), .Usage = mo("PercentProcessorTime")}).ToList
+            Dim results As ManagementObjectCollection = searcher.Get
+            Dim query = (From mo As ManagementObject In results Select New With {.Name = mo("Name"), .Usage = mo("PercentProcessorTime")}).ToList
+            results.Dispose()
+            searcher.Dispose()
             Application.DoEvents()
             Dim m As String = ""
             Dim k As String = ""
@@ -206,6 +209,7 @@ Public Class Main
                                  Me.C.ClientRectangle.Width + (gutterWidth * 2), _
                                  Me.C.ClientRectangle.Height + (gutterWidth * 2))
 
+        bgBrush.Dispose()
         bgBrush = New SolidBrush(Me.CORES.BackColor)
 
         e.Graphics.FillRectangle(bgBrush, _
@@ -215,6 +219,7 @@ Public Class Main
                                  Me.CORES.ClientRectangle.Height + (gutterWidth * 2))
 
 
+        bgBrush.Dispose()
         bgBrush = New SolidBrush(Me.Panel2.BackColor)
 
         e.Graphics.FillRectangle(bgBrush, _
@@ -222,6 +227,7 @@ Public Class Main
                                  Me.Panel2.Top - gutterWidth, _
                                  Me.Panel2.ClientRectangle.Width + (gutterWidth * 2), _
                                  Me.Panel2.ClientRectangle.Height + (gutterWidth * 2))
+        bgBrush.Dispose()
 
 
     End Sub
@@ -374,7 +380,10 @@ Public Class Main
                 Dim searcher As New Management.ManagementObjectSearcher _
                    ("select * from Win32_PerfFormattedData_PerfOS_Processor")
 
-                Dim query = (From mo As ManagementObject In searcher.Get Select New With {.Name = mo("Name"), .Usage = mo("PercentProcessorTime")}).ToList
+                Dim results As ManagementObjectCollection = searcher.Get
+                Dim query = (From mo As ManagementObject In results Select New With {.Name = mo("Name"), .Usage = mo("PercentProcessorTime")}).ToList
+                results.Dispose()
+                searcher.Dispose()
                 Application.DoEvents()
                 Dim k As String = ""
                 Dim v As String = ""
@@ -411,7 +420,10 @@ Public Class Main
                 Dim searcher As New Management.ManagementObjectSearcher _
                    ("select * from Win32_PerfFormattedData_PerfOS_Processor")
 
-                Dim query = (From mo As ManagementObject In searcher.Get Select New With {.Name = mo("Name"), .Usage = mo("PercentProcessorTime")}).ToList
+                Dim results As ManagementObjectCollection = searcher.Get
+                Dim query = (From mo As ManagementObject In results Select New With {.Name = mo("Name"), .Usage = mo("PercentProcessorTime")}).ToList
+                results.Dispose()
+                searcher.Dispose()
                 Application.DoEvents()
                 Dim k As String = ""
                 Dim v As String = ""

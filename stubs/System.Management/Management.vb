@@ -37,7 +37,18 @@ Public Class ManagementObject
 
 End Class
 
+' What [Get] returns. Its objects hold plain values, so Dispose has nothing to release.
+Public Class ManagementObjectCollection
+    Inherits List(Of ManagementObject)
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+    End Sub
+
+End Class
+
 Public Class ManagementObjectSearcher
+    Inherits System.ComponentModel.Component
 
     Private ReadOnly Query As String
 
@@ -52,7 +63,7 @@ Public Class ManagementObjectSearcher
         Query = queryString
     End Sub
 
-    Public Function [Get]() As List(Of ManagementObject)
+    Public Function [Get]() As ManagementObjectCollection
         Select Case LCase(Trim(Mid(Query, InStr(LCase(Query), " from ") + 6)))
             Case "win32_processor"
                 Return Processors()
@@ -63,7 +74,7 @@ Public Class ManagementObjectSearcher
     End Function
 
     ' One object per processor package (socket).
-    Private Shared Function Processors() As List(Of ManagementObject)
+    Private Shared Function Processors() As ManagementObjectCollection
         Dim fields As New Dictionary(Of String, String)
         For Each line As String In Split(Lscpu("") & vbLf & File.ReadAllText("/proc/cpuinfo"), vbLf)
             Dim colon As Integer = InStr(line, ":")
@@ -78,7 +89,7 @@ Public Class ManagementObjectSearcher
         Dim rows = From line In Split(Lscpu("-p=CPU,CORE,SOCKET"), vbLf)
                    Where line <> "" AndAlso Not line.StartsWith("#")
                    Select Split(line, ",")
-        Dim result As New List(Of ManagementObject)
+        Dim result As New ManagementObjectCollection
         For Each package In rows.GroupBy(Function(row) row(2))
             result.Add(New ManagementObject(New Dictionary(Of String, Object) From {
                 {"Name", field("Model name")},
@@ -92,8 +103,8 @@ Public Class ManagementObjectSearcher
 
     ' One object per logical processor ("0", "1", ...) and "_Total", each with the whole percent
     ' of busy time since the previous query.
-    Private Shared Function ProcessorTimes() As List(Of ManagementObject)
-        Dim result As New List(Of ManagementObject)
+    Private Shared Function ProcessorTimes() As ManagementObjectCollection
+        Dim result As New ManagementObjectCollection
         Dim lines = File.ReadAllLines("/proc/stat").Where(Function(l) l.StartsWith("cpu")).ToList()
         ' The first line, "cpu", is the whole machine: _Total goes last, as WMI lists it.
         For Each line As String In lines.Skip(1).Concat(lines.Take(1))
