@@ -36,9 +36,9 @@ Partial Class Main
         Me.lblShortDesc = New System.Windows.Forms.Label()
         Me.FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog()
         Me.Button2 = New System.Windows.Forms.Button()
-        Me.cpuLabel = New System.Windows.Forms.Label()
+        Me.lblLogFiles = New System.Windows.Forms.Label()
         Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
-        Me.C = New System.Windows.Forms.ListBox()
+        Me.CPUS = New System.Windows.Forms.ListBox()
         Me.lProc = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.Label6 = New System.Windows.Forms.Label()
@@ -201,31 +201,31 @@ Partial Class Main
         Me.Button2.Text = "Start Logging"
         Me.Button2.UseVisualStyleBackColor = True
         '
-        'cpuLabel
+        'lblLogFiles
         '
-        Me.cpuLabel.AutoSize = True
-        Me.cpuLabel.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cpuLabel.Location = New System.Drawing.Point(21, 21)
-        Me.cpuLabel.Name = "cpuLabel"
-        Me.cpuLabel.Size = New System.Drawing.Size(72, 16)
-        Me.cpuLabel.TabIndex = 15
-        Me.cpuLabel.Text = "Log Files"
+        Me.lblLogFiles.AutoSize = True
+        Me.lblLogFiles.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblLogFiles.Location = New System.Drawing.Point(21, 21)
+        Me.lblLogFiles.Name = "lblLogFiles"
+        Me.lblLogFiles.Size = New System.Drawing.Size(72, 16)
+        Me.lblLogFiles.TabIndex = 15
+        Me.lblLogFiles.Text = "Log Files"
         '
         'Timer2
         '
         Me.Timer2.Interval = 1000
         '
-        'C
+        'CPUS
         '
-        Me.C.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.C.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.C.FormattingEnabled = True
-        Me.C.IntegralHeight = False
-        Me.C.ItemHeight = 14
-        Me.C.Location = New System.Drawing.Point(15, 100)
-        Me.C.Name = "C"
-        Me.C.Size = New System.Drawing.Size(333, 108)
-        Me.C.TabIndex = 17
+        Me.CPUS.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.CPUS.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CPUS.FormattingEnabled = True
+        Me.CPUS.IntegralHeight = False
+        Me.CPUS.ItemHeight = 14
+        Me.CPUS.Location = New System.Drawing.Point(15, 100)
+        Me.CPUS.Name = "CPUS"
+        Me.CPUS.Size = New System.Drawing.Size(333, 108)
+        Me.CPUS.TabIndex = 17
         '
         'lProc
         '
@@ -579,7 +579,7 @@ Partial Class Main
         Me.Panel4.Controls.Add(Me.chkNever)
         Me.Panel4.Controls.Add(Me.chkHourly)
         Me.Panel4.Controls.Add(Me.chkDaily)
-        Me.Panel4.Controls.Add(Me.cpuLabel)
+        Me.Panel4.Controls.Add(Me.lblLogFiles)
         Me.Panel4.Location = New System.Drawing.Point(658, 214)
         Me.Panel4.Name = "Panel4"
         Me.Panel4.Size = New System.Drawing.Size(152, 124)
@@ -681,7 +681,7 @@ Partial Class Main
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.lProc)
-        Me.Controls.Add(Me.C)
+        Me.Controls.Add(Me.CPUS)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.lblShortDesc)
         Me.Controls.Add(Me.RESULTS)
@@ -722,9 +722,9 @@ Partial Class Main
     Friend WithEvents lblShortDesc As System.Windows.Forms.Label
     Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents Button2 As System.Windows.Forms.Button
-    Friend WithEvents cpuLabel As System.Windows.Forms.Label
+    Friend WithEvents lblLogFiles As System.Windows.Forms.Label
     Friend WithEvents Timer2 As System.Windows.Forms.Timer
-    Friend WithEvents C As System.Windows.Forms.ListBox
+    Friend WithEvents CPUS As System.Windows.Forms.ListBox
     Friend WithEvents lProc As System.Windows.Forms.Label
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label

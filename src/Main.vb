@@ -28,9 +28,9 @@ Public Class Main
         LOGSTARTTIME = Seconds_Counter()
 
         Call RefreshSystem()
-        ' This fires C_SelectedIndexChanged to fill the detail labels. If WMI returned no
+        ' This fires CPUS_SelectedIndexChanged to fill the detail labels. If WMI returned no
         ' processor, the resulting error is skipped.
-        Me.C.SelectedIndex = 0
+        Me.CPUS.SelectedIndex = 0
 
         Me.FREQ.Items.Add("1")
         Me.FREQ.Items.Add("2")
@@ -48,13 +48,13 @@ Public Class Main
     End Sub
     ''' <summary>
     ''' Slots are filled from index 1, so slot 0 stays empty and up to 99 processors fit. The list
-    ''' text "1 = name" carries that index back to C_SelectedIndexChanged.
+    ''' text "1 = name" carries that index back to CPUS_SelectedIndexChanged.
     ''' </summary>
     Dim AllCPUs(99) As ManagementObject
     Public Sub RefreshSystem()
 
 
-        Me.C.Items.Clear()
+        Me.CPUS.Items.Clear()
 
         Dim scope As ManagementScope = New ManagementScope("\\.\root\cimv2")
         scope.Connect()
@@ -68,7 +68,7 @@ Public Class Main
         For Each mo In searcher.Get()
             index += 1
             Me.AllCPUs(index) = mo
-            Me.C.Items.Add(index & " = " & mo("Name"))
+            Me.CPUS.Items.Add(index & " = " & mo("Name"))
         Next
 
     End Sub
@@ -166,12 +166,12 @@ Public Class Main
         Call Say("Logging Started.")
     End Sub
 
-    Private Sub C_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles C.SelectedIndexChanged
+    Private Sub CPUS_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles CPUS.SelectedIndexChanged
         On Error Resume Next
-        If InStr(Me.C.Text, "=") = 0 Then Exit Sub
+        If InStr(Me.CPUS.Text, "=") = 0 Then Exit Sub
         ' The number left of "=" is the AllCPUs slot written by RefreshSystem. The two must stay
         ' in step.
-        Dim V As Integer = Val(Trim(Get_Part(Me.C.Text, "=", 1)))
+        Dim V As Integer = Val(Trim(Get_Part(Me.CPUS.Text, "=", 1)))
         Me.lProc.Text = AllCPUs(V)("Name")
         Me.lManufacturer.Text = AllCPUs(V)("Manufacturer")
         Me.lFrequency.Text = AllCPUs(V)("MaxClockSpeed") & " MHz"
@@ -195,19 +195,19 @@ Public Class Main
     End Sub
 
     ''' <summary>
-    ''' C and CORES have no border, so a 2-pixel band in each control's own back colour is drawn
+    ''' CPUS and CORES have no border, so a 2-pixel band in each control's own back colour is drawn
     ''' around them and Panel2.
     ''' </summary>
     Private Sub Main_Paint(ByVal sender As System.Object, ByVal e As PaintEventArgs) Handles Me.Paint
         On Error Resume Next
 
-        Dim bgBrush As Brush = New SolidBrush(Me.C.BackColor)
+        Dim bgBrush As Brush = New SolidBrush(Me.CPUS.BackColor)
         Dim gutterWidth As Integer = 2
         e.Graphics.FillRectangle(bgBrush, _
-                                 Me.C.Left - gutterWidth, _
-                                 Me.C.Top - gutterWidth, _
-                                 Me.C.ClientRectangle.Width + (gutterWidth * 2), _
-                                 Me.C.ClientRectangle.Height + (gutterWidth * 2))
+                                 Me.CPUS.Left - gutterWidth, _
+                                 Me.CPUS.Top - gutterWidth, _
+                                 Me.CPUS.ClientRectangle.Width + (gutterWidth * 2), _
+                                 Me.CPUS.ClientRectangle.Height + (gutterWidth * 2))
 
         bgBrush.Dispose()
         bgBrush = New SolidBrush(Me.CORES.BackColor)

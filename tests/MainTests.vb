@@ -47,7 +47,7 @@ Public Class MainTests
     <Fact>
     Public Sub Processors_AreListedWithTheSelectedOnesDetails()
         OnForm(Sub(f)
-                   Assert.Equal("1 = " & f.lProc.Text, f.C.Items(0))
+                   Assert.Equal("1 = " & f.lProc.Text, f.CPUS.Items(0))
                    Assert.NotEqual("Loading", f.lProc.Text)
                    Assert.NotEqual("Loading", f.lManufacturer.Text)
                    Assert.Matches("^[1-9]\d* MHz$", f.lFrequency.Text)
