@@ -77,7 +77,7 @@ Public Class Main
         Call OPEN_ORDERING_URL()
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles ORDERBUTTON.Click
+    Private Sub ORDERBUTTON_Click(sender As System.Object, e As System.EventArgs) Handles ORDERBUTTON.Click
         Call OPEN_ORDERING_URL()
     End Sub
 
@@ -252,7 +252,7 @@ Public Class Main
         Me.ShowInTaskbar = False
     End Sub
 
-    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Call SendToTray()
     End Sub
 
