@@ -83,13 +83,13 @@ Public Class Main
 
     Public Sub Say(ByVal s As String)
         On Error Resume Next
-        Dim count As Integer
+        Dim limit As Integer
         ' Newest entries go on top. Once the list passes 1000, the entry at index 1000, the
         ' oldest, is dropped.
         Me.RESULTS.Items.Insert(0, TimeOfDay.ToLongTimeString & " - " & s)
-        count = 1000
-        If Me.RESULTS.Items.Count > count Then
-            Me.RESULTS.Items.RemoveAt(count)
+        limit = 1000
+        If Me.RESULTS.Items.Count > limit Then
+            Me.RESULTS.Items.RemoveAt(limit)
         End If
         ' Lets the list repaint while long WMI queries are running.
         Application.DoEvents()
@@ -141,16 +141,16 @@ Public Class Main
             Call Say("Upgrade to enable logging for more than 1 hour.")
         End If
 
-        Dim j As String = ""
+        Dim folder As String = ""
 
-        j = Me.tBase.Text
-        j = j & "\"
-        j = ReplaceAnyCase(j, "\\", "\")
+        folder = Me.tBase.Text
+        folder = folder & "\"
+        folder = ReplaceAnyCase(folder, "\\", "\")
         ' The directory is created before the check, so the error only shows if creation failed.
-        Call MakeADir(j)
+        Call MakeADir(folder)
 
-        If Directory.Exists(j) = False Then
-            MsgBox("Base Directory not found!" & vbNewLine & vbNewLine & j, vbCritical, "Error")
+        If Directory.Exists(folder) = False Then
+            MsgBox("Base Directory not found!" & vbNewLine & vbNewLine & folder, vbCritical, "Error")
             Exit Sub
         End If
 
@@ -171,12 +171,12 @@ Public Class Main
         If InStr(Me.CPUS.Text, "=") = 0 Then Exit Sub
         ' The number left of "=" is the AllCPUs slot written by RefreshSystem. The two must stay
         ' in step.
-        Dim V As Integer = Val(Trim(Get_Part(Me.CPUS.Text, "=", 1)))
-        Me.lProc.Text = AllCPUs(V)("Name")
-        Me.lManufacturer.Text = AllCPUs(V)("Manufacturer")
-        Me.lFrequency.Text = AllCPUs(V)("MaxClockSpeed") & " MHz"
-        Me.lLogical.Text = AllCPUs(V)("NumberOfLogicalProcessors")
-        Me.lCores.Text = AllCPUs(V)("NumberOfCores")
+        Dim index As Integer = Val(Trim(Get_Part(Me.CPUS.Text, "=", 1)))
+        Me.lProc.Text = AllCPUs(index)("Name")
+        Me.lManufacturer.Text = AllCPUs(index)("Manufacturer")
+        Me.lFrequency.Text = AllCPUs(index)("MaxClockSpeed") & " MHz"
+        Me.lLogical.Text = AllCPUs(index)("NumberOfLogicalProcessors")
+        Me.lCores.Text = AllCPUs(index)("NumberOfCores")
 
     End Sub
 
@@ -271,9 +271,9 @@ Public Class Main
         On Error Resume Next
         ' FREQ holds seconds and the timer needs milliseconds, so "5" gives 5000. Empty,
         ' non-numeric, zero or negative text falls back to 1000.
-        Dim X As Integer = (Val(Me.FREQ.Text) * 1000)
-        If X <= 0 Then X = 1000
-        Me.tmrLog.Interval = X
+        Dim interval As Integer = (Val(Me.FREQ.Text) * 1000)
+        If interval <= 0 Then interval = 1000
+        Me.tmrLog.Interval = interval
     End Sub
 
     Private Sub FREQ_KeyUp(sender As Object, e As KeyEventArgs) Handles FREQ.KeyUp
@@ -348,7 +348,7 @@ Public Class Main
 
 
         End If
-        Dim I As String = ""
+        Dim logLine As String = ""
         filename = filename & "." & extension
         filepath = filepath & filename
 
@@ -357,20 +357,20 @@ Public Class Main
         ' label takes its own column before its value.
         If extension = "txt" Then
             If Me.chkDate.Checked = True Then
-                I = I & Date_String_Div() & " "
+                logLine = logLine & Date_String_Div() & " "
             End If
             If Me.chkTime.Checked = True Then
-                I = I & Time_String_Div() & " "
+                logLine = logLine & Time_String_Div() & " "
             End If
 
             If Me.chkTotal.Checked = True Then
                 If Me.chkDescriptors.Checked = True Then
-                    I = I & "Total: "
+                    logLine = logLine & "Total: "
                 End If
 
                 ' This counter is shared with Timer2. Each NextValue measures from the previous
                 ' call by either timer, so the sampled span varies.
-                I = I & CInt(Me.PerformanceCounter.NextValue) & PercentSymbol() & " "
+                logLine = logLine & CInt(Me.PerformanceCounter.NextValue) & PercentSymbol() & " "
             End If
 
             ' The WMI class also returns the _Total instance, so it is written alongside each
@@ -389,11 +389,11 @@ Public Class Main
                 Dim v As String = ""
 
 
-                For i2 As Integer = 0 To query.Count - 1
-                    k = query.Item(i2).Name
-                    v = query.Item(i2).Usage
-                    If Me.chkDescriptors.Checked = True Then I = I & k & ": "
-                    I = I & v & PercentSymbol() & " "
+                For i As Integer = 0 To query.Count - 1
+                    k = query.Item(i).Name
+                    v = query.Item(i).Usage
+                    If Me.chkDescriptors.Checked = True Then logLine = logLine & k & ": "
+                    logLine = logLine & v & PercentSymbol() & " "
                 Next
 
             End If
@@ -401,18 +401,18 @@ Public Class Main
         Else
 
             If Me.chkDate.Checked = True Then
-                I = I & Date_String_Div() & ", "
+                logLine = logLine & Date_String_Div() & ", "
             End If
             If Me.chkTime.Checked = True Then
-                I = I & Time_String_Div() & ", "
+                logLine = logLine & Time_String_Div() & ", "
             End If
 
             If Me.chkTotal.Checked = True Then
                 If Me.chkDescriptors.Checked = True Then
-                    I = I & "Total,"
+                    logLine = logLine & "Total,"
                 End If
 
-                I = I & CInt(Me.PerformanceCounter.NextValue) & PercentSymbol() & ", "
+                logLine = logLine & CInt(Me.PerformanceCounter.NextValue) & PercentSymbol() & ", "
             End If
 
             If Me.chkCores.Checked = True Then
@@ -429,11 +429,11 @@ Public Class Main
                 Dim v As String = ""
 
 
-                For i2 As Integer = 0 To query.Count - 1
-                    k = query.Item(i2).Name
-                    v = query.Item(i2).Usage
-                    If Me.chkDescriptors.Checked = True Then I = I & k & ","
-                    I = I & v & PercentSymbol() & ", "
+                For i As Integer = 0 To query.Count - 1
+                    k = query.Item(i).Name
+                    v = query.Item(i).Usage
+                    If Me.chkDescriptors.Checked = True Then logLine = logLine & k & ","
+                    logLine = logLine & v & PercentSymbol() & ", "
                 Next
             End If
 
@@ -441,14 +441,14 @@ Public Class Main
 
         ' Trim drops the trailing space, which leaves a CSV line ending in ",". The next line
         ' removes that comma, so "45%, " becomes "45%".
-        I = Trim(I)
-        If Last_Char(I) = "," Then I = Rem_Last_Char(I)
+        logLine = Trim(logLine)
+        If Last_Char(logLine) = "," Then logLine = Rem_Last_Char(logLine)
 
         ' With no fields ticked, nothing is logged and no file is touched.
-        If Trim(I) = "" Then Exit Sub
-        Call Say("LOGGED: " & I)
+        If Trim(logLine) = "" Then Exit Sub
+        Call Say("LOGGED: " & logLine)
         ' Opened in append mode, one line per tick.
-        Call SaveTextToFile(I & vbNewLine, filepath, "", True, False)
+        Call SaveTextToFile(logLine & vbNewLine, filepath, "", True, False)
 
     End Sub
 
