@@ -117,7 +117,6 @@ Public Class Main
             results.Dispose()
             searcher.Dispose()
             Application.DoEvents()
-            Dim m As String = ""
             Dim k As String = ""
             Dim v As String = ""
 
@@ -125,7 +124,7 @@ Public Class Main
             For i As Integer = 0 To query.Count - 1
                 k = query.Item(i).Name
                 v = query.Item(i).Usage
-                Me.CORES.Items.Add(k & " = " & v.ToString & "%")
+                Me.CORES.Items.Add(k & " = " & v & "%")
             Next
 
         End If
@@ -183,9 +182,7 @@ Public Class Main
     Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles Button4.Click
         On Error Resume Next
 
-        Dim DIALOG As DialogResult
-        DIALOG = Me.FolderBrowserDialog1.ShowDialog()
-        If DIALOG = DialogResult.OK Then
+        If Me.FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
             Me.tBase.Text = FolderBrowserDialog1.SelectedPath & "\"
             ' Changing the folder stops logging, and the user must start it again.
             If Me.tmrLog.Enabled = True Then Call StopLog()
