@@ -50,7 +50,7 @@ Module basOBRILIN
         Main.lblTITLE.Text = APP_NAME
         Main.lblShortDesc.Text = APP_SHORT_DESC
 
-        Main.ICO.Left = 10
+        Main.ICO.Left = MARGIN
         Main.ICO.Top = 3
         Main.lblTITLE.Left = Main.ICO.Right + 7
         Main.lblShortDesc.Left = Main.lblTITLE.Left + 1
